@@ -403,12 +403,12 @@ Partial Public Class frmMain
                 End If
             Next
             ' These rows are saved to ResultsList as the copy that RestoreResults rebuilds from.
-            ' SortedBy = 1 marks the fresh list as being in scan order.
+            ' Sort.SortedBy = 1 marks the fresh list as being in scan order.
             ReDim ResultsArray(lstResults.Items.Count - 1)
             lstResults.Items.CopyTo(ResultsArray, 0)
             ResultsList.Clear()
             ResultsList.AddRange(ResultsArray)
-            SortedBy = 1
+            Sort.SortedBy = 1
             EnableUI()
             tmrScanStatus.Enabled = False
             lblStatus.Text = IIf(CancelScan, "Scan Canceled", "Scan Complete - " & (EndIP - StartIP + 1) & "/" & (EndIP - StartIP + 1))

@@ -160,7 +160,7 @@ Partial Public Class frmMain
             ' and SortBy -2), the shell sort is skipped and the list is only reversed below.
             If SortBy <> SortedBy * -1 Then 'The user wants to sort in a new way
                 'Shell Sort
-                Incerment = (lstResults.Items.Count - 1) \ 2
+                Incerment = lstResults.Items.Count \ 2
                 Do Until Incerment <= 0
                     LastSwapIndex = lstResults.Items.Count - 1 - Incerment
                     Do
@@ -180,7 +180,7 @@ Partial Public Class frmMain
                                 End If
                             Else
                                 'Sort by MAC address or host name
-                                If lstResults.Items(i).SubItems(SortBy - 1 * Math.Sign(SortBy - 1)).Text > lstResults.Items(i + Incerment).SubItems(SortBy - 1 * Math.Sign(SortBy - 1)).Text Then 'Time to swap
+                                If lstResults.Items(i).SubItems(Math.Abs(SortBy) - 1).Text > lstResults.Items(i + Incerment).SubItems(Math.Abs(SortBy) - 1).Text Then 'Time to swap
                                     'Swap items
                                     TmpItem = lstResults.Items(i)
                                     lstResults.Items(i) = CType(lstResults.Items(i + Incerment).Clone, ListViewItem)

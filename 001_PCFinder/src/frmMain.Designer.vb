@@ -278,7 +278,7 @@ Partial Class frmMain
         Me.lblStatus.Margin = New System.Windows.Forms.Padding(5, 3, 10, 2)
         Me.lblStatus.Name = "lblStatus"
         Me.lblStatus.Size = New System.Drawing.Size(300, 20)
-        Me.lblStatus.Text = "Created by Jane Doe - http://www.author.example/"
+        Me.lblStatus.Text = "Created by Sample Author - http://www.author.example/"
         '
         'prgScanProgress
         '
