@@ -1,0 +1,42 @@
+#!/usr/bin/env bash
+# Builds PCFinder, RunUpdate and the tests, then runs one of them inside
+# the project's own network namespace (stubs/testlan.sh) under Mono, with MONO_IOMAP=all and an
+# Xvfb display when none is set. Run as root from anywhere:
+#   bash run.sh test        the tests
+#   bash run.sh pcfinder    PCFinder
+#   bash run.sh runupdate   RunUpdate, from bin/ beside PCFinder.exe
+set -eu
+cd "$(dirname "$0")"
+RUN=${TMPDIR:-/tmp}/pcfinder-run
+mkdir -p "$RUN"
+
+# Restore and build here: the namespace reaches no registry.
+dotnet build 003_Tests/src/PCFinder.Tests.vbproj -nologo -v:q
+bash stubs/testlan.sh up
+
+stop() {
+  for p in "$RUN"/*.pid; do [ -f "$p" ] && kill "$(cat "$p")" 2>/dev/null; rm -f "$p"; done
+}
+trap stop EXIT
+if [ -z "${DISPLAY:-}" ]; then
+  Xvfb :77 -screen 0 1280x1024x24 -nolisten tcp >"$RUN/xvfb.log" 2>&1 & echo $! >"$RUN/xvfb.pid"
+  export DISPLAY=:77
+  sleep 1
+fi
+in_ns=(ip netns exec pcfinder env MONO_IOMAP=all DISPLAY="$DISPLAY")
+# A program that PCFinder or RunUpdate starts by its backslash path gets its folder as StartupPath
+# but not as Mono's assembly folder, so MONO_PATH names bin/ for PCFinder's own DLLs.
+in_bin=("${in_ns[@]}" MONO_PATH="$PWD/bin")
+
+case "${1:-}" in
+  test)
+    "${in_ns[@]}" mono 003_Tests/bin/xunit.console.exe 003_Tests/bin/PCFinder.Tests.dll -noappdomain ;;
+  pcfinder)
+    "${in_bin[@]}" mono bin/PCFinder.exe ;;
+  runupdate)
+    "${in_bin[@]}" mono bin/RunUpdate.exe ;;
+  *)
+    echo "usage: bash run.sh test|pcfinder|runupdate" >&2; exit 2 ;;
+esac
+# After Download Update, or from RunUpdate, RunningUpdate.exe or PCFinder.exe still runs: wait.
+while pgrep -f 'bin.(PCFinder|RunningUpdate)\.exe' >/dev/null; do sleep 1; done
