@@ -1,10 +1,10 @@
 #!/usr/bin/env bash
-# Builds PCFinder, RunUpdate and the tests, then runs one of them inside
+# Builds PCFinder, RunUpdate, the tests and the installer stand-in, then runs one of them inside
 # the project's own network namespace (stubs/testlan.sh) under Mono, with MONO_IOMAP=all and an
 # Xvfb display when none is set. Run as root from anywhere:
 #   bash run.sh test        the tests
-#   bash run.sh pcfinder    PCFinder
-#   bash run.sh runupdate   RunUpdate, from bin/ beside PCFinder.exe
+#   bash run.sh pcfinder    PCFinder, with the stand-in update server (stubs/server on port 80)
+#   bash run.sh runupdate   RunUpdate, from bin/ beside PCFinder.exe, with the stand-in installer
 set -eu
 cd "$(dirname "$0")"
 RUN=${TMPDIR:-/tmp}/pcfinder-run
@@ -32,8 +32,12 @@ case "${1:-}" in
   test)
     "${in_ns[@]}" mono 003_Tests/bin/xunit.console.exe 003_Tests/bin/PCFinder.Tests.dll -noappdomain ;;
   pcfinder)
+    "${in_ns[@]}" python3 -m http.server 80 --bind 127.0.0.1 --directory stubs/server >"$RUN/server.log" 2>&1 &
+    echo $! >"$RUN/server.pid"
     "${in_bin[@]}" mono bin/PCFinder.exe ;;
   runupdate)
+    # RunUpdate runs the installer that PCFinder has downloaded: the stand-in, unless one is there.
+    cp -n stubs/server/Update.exe bin/
     "${in_bin[@]}" mono bin/RunUpdate.exe ;;
   *)
     echo "usage: bash run.sh test|pcfinder|runupdate" >&2; exit 2 ;;
