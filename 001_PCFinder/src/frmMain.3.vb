@@ -330,7 +330,9 @@ Partial Public Class frmMain
                 txtStartOctet2.Focus()
             End If
         Else
-            txtStartOctet1.Text = Nothing
+            ' "" and not Nothing: Mono raises TextChanged for Nothing even on an empty box, which
+            ' would call this handler without end. The other octet boxes do the same.
+            txtStartOctet1.Text = ""
         End If
         ' The start and end boxes for octets 1 to 3 copy into each other. So both addresses always
         ' share the first three octets, and only the fourth octet sets the range.
@@ -357,7 +359,7 @@ Partial Public Class frmMain
                 txtStartOctet3.Focus()
             End If
         Else
-            txtStartOctet2.Text = Nothing
+            txtStartOctet2.Text = ""
         End If
         txtEndOctet2.Text = txtStartOctet2.Text
     End Sub
@@ -379,7 +381,7 @@ Partial Public Class frmMain
                 txtStartOctet4.Focus()
             End If
         Else
-            txtStartOctet3.Text = Nothing
+            txtStartOctet3.Text = ""
         End If
         txtEndOctet3.Text = txtStartOctet3.Text
     End Sub
@@ -396,7 +398,7 @@ Partial Public Class frmMain
                 txtStartOctet4.Text = Nothing
             End If
         Else
-            txtStartOctet4.Text = Nothing
+            txtStartOctet4.Text = ""
         End If
     End Sub
 
@@ -492,7 +494,7 @@ Partial Public Class frmMain
                 txtEndOctet2.Focus()
             End If
         Else
-            txtEndOctet1.Text = Nothing
+            txtEndOctet1.Text = ""
         End If
         txtStartOctet1.Text = txtEndOctet1.Text
     End Sub
@@ -514,7 +516,7 @@ Partial Public Class frmMain
                 txtEndOctet3.Focus()
             End If
         Else
-            txtEndOctet2.Text = Nothing
+            txtEndOctet2.Text = ""
         End If
         txtStartOctet2.Text = txtEndOctet2.Text
     End Sub
@@ -536,7 +538,7 @@ Partial Public Class frmMain
                 txtEndOctet4.Focus()
             End If
         Else
-            txtEndOctet3.Text = Nothing
+            txtEndOctet3.Text = ""
         End If
         txtStartOctet3.Text = txtEndOctet3.Text
     End Sub
@@ -549,7 +551,7 @@ Partial Public Class frmMain
                 txtEndOctet4.Text = Nothing
             End If
         Else
-            txtEndOctet4.Text = Nothing
+            txtEndOctet4.Text = ""
         End If
     End Sub
 

@@ -104,8 +104,8 @@ Public Module UI
     End Function
 
     ''' <summary>
-    ''' Puts rows in the result list as a finished scan leaves them, in lstResults and in the copy
-    ''' that the program restores from. Each row is "IP|MAC|Host Name".
+    ''' Puts rows in the result list as a finished scan leaves them: in lstResults, in the copy that
+    ''' the program restores from, and with the menus enabled. Each row is "IP|MAC|Host Name".
     ''' </summary>
     Public Sub Fill(ByVal ParamArray Rows() As String)
         Dim Saved = DirectCast(GetType(PCFinder.frmMain).GetField("ResultsList", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Main), List(Of ListViewItem))
@@ -113,6 +113,7 @@ Public Module UI
             Dim Item = Main.lstResults.Items.Add(New ListViewItem(Row.Split("|"c)))
             Saved.Add(Item)
         Next
+        GetType(PCFinder.frmMain).GetMethod("EnableUI", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Main, {False})
     End Sub
 
     ''' <summary>The result list's rows, each as "IP|MAC|Host Name".</summary>
