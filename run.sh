@@ -19,8 +19,9 @@ stop() {
 }
 trap stop EXIT
 if [ -z "${DISPLAY:-}" ]; then
-  Xvfb :77 -screen 0 1280x1024x24 -nolisten tcp >"$RUN/xvfb.log" 2>&1 & echo $! >"$RUN/xvfb.pid"
-  export DISPLAY=:77
+  n=77; while [ -e "/tmp/.X$n-lock" ]; do n=$((n + 1)); done
+  Xvfb ":$n" -screen 0 1280x1024x24 -nolisten tcp >"$RUN/xvfb.log" 2>&1 & echo $! >"$RUN/xvfb.pid"
+  export DISPLAY=":$n"
   sleep 1
 fi
 in_ns=(ip netns exec pcfinder env MONO_IOMAP=all DISPLAY="$DISPLAY")
