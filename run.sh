@@ -16,6 +16,7 @@ bash stubs/testlan.sh up
 
 stop() {
   for p in "$RUN"/*.pid; do [ -f "$p" ] && kill "$(cat "$p")" 2>/dev/null; rm -f "$p"; done
+  bash stubs/testlan.sh down
 }
 trap stop EXIT
 if [ -z "${DISPLAY:-}" ]; then
