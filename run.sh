@@ -9,6 +9,10 @@ set -eu
 cd "$(dirname "$0")"
 RUN=${TMPDIR:-/tmp}/pcfinder-run
 mkdir -p "$RUN"
+case "${1:-}" in
+  test|pcfinder|runupdate) ;;
+  *) echo "usage: bash run.sh test|pcfinder|runupdate" >&2; exit 2 ;;
+esac
 
 # Restore and build here: the namespace reaches no registry.
 dotnet build 003_Tests/src/PCFinder.Tests.vbproj -nologo -v:q
@@ -41,8 +45,6 @@ case "${1:-}" in
     # RunUpdate runs the installer that PCFinder has downloaded: the stand-in, unless one is there.
     cp -n stubs/server/Update.exe bin/
     "${in_bin[@]}" mono bin/RunUpdate.exe ;;
-  *)
-    echo "usage: bash run.sh test|pcfinder|runupdate" >&2; exit 2 ;;
 esac
 # After Download Update, or from RunUpdate, RunningUpdate.exe or PCFinder.exe still runs: wait.
 while pgrep -f 'bin.(PCFinder|RunningUpdate)\.exe' >/dev/null; do sleep 1; done
