@@ -55,13 +55,19 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' Fills in one host as the Options panel describes: a host that does not answer a ping is
+    ''' Fills in one host as the Options panel describes: a host that does not answer a ping (or
+    ''' one that Mono refuses to ping, such as a broadcast address) is
     ''' "Not Responding" in both columns. A WAN scan looks up no MAC address and takes host names
     ''' from DNS only. Otherwise the MAC comes from the ARP table (Fast MAC Lookup) or the NetBIOS
     ''' reply, and the host name from the NetBIOS reply, then DNS when AlternateHostNames is on.
     ''' </summary>
     Private Sub ScanHost(ByVal IPAddr As String, ByRef MACAddr As String, ByRef HostName As String)
-        If My.Computer.Network.Ping(IPAddr, 1000) = False Then
+        Dim blnReply As Boolean = False
+        Try
+            blnReply = My.Computer.Network.Ping(IPAddr, 1000)
+        Catch ex As Exception
+        End Try
+        If blnReply = False Then
             MACAddr = "Not Responding"
             HostName = "Not Responding"
             Exit Sub

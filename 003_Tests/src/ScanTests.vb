@@ -7,11 +7,11 @@ Imports System.Text.RegularExpressions
 Public Class ScanTests
     Private Const MAC As String = "([0-9A-F]{2}-){5}[0-9A-F]{2}"
 
-    ''' <summary>Starts a scan of 10.77.0.2 to 10.77.0.Last from the main window and waits for its end.</summary>
-    Private Shared Function Scan(ByVal Options As Action(Of PCFinder.frmMain), Optional ByVal Last As String = "4") As String()
+    ''' <summary>Starts a scan of 10.77.0.First to 10.77.0.Last from the main window and waits for its end.</summary>
+    Private Shared Function Scan(ByVal Options As Action(Of PCFinder.frmMain), Optional ByVal Last As String = "4", Optional ByVal First As String = "2") As String()
         Dim Main = UI.Start()
         Options(Main)
-        Main.txtStartOctet4.Text = "2"
+        Main.txtStartOctet4.Text = First
         Main.txtEndOctet4.Text = Last
         Main.btnStart.PerformClick()
         UI.WaitFor(Function() Main.btnStart.Text = "Start Scan")
@@ -26,6 +26,16 @@ Public Class ScanTests
                    Assert.DoesNotMatch("00-00-00-00-00-00", Rows(0))
                    Assert.Matches("^10\.77\.0\.3\|" & MAC & "\|lanhost3$", Rows(1))
                    Assert.Equal("10.77.0.4|Not Responding|Not Responding", Rows(2))
+                   Assert.Equal("Scan Complete - 3/3", UI.Main.lblStatus.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub BroadcastAddressIsNotResponding()
+        ' Mono refuses to ping the LAN's broadcast address: a silent host, not the end of PCFinder.
+        UI.Run(Sub()
+                   Dim Rows = Scan(Sub(Main) Exit Sub, "255", "253")
+                   Assert.Equal("10.77.0.255|Not Responding|Not Responding", Rows(2))
                    Assert.Equal("Scan Complete - 3/3", UI.Main.lblStatus.Text)
                End Sub)
     End Sub
