@@ -29,9 +29,10 @@ Public Class frmFilter
         Dim i As Integer
         If chkSelItems.Checked Then
             'Just selects items
+            ' The search takes whole addresses, so 10.0.0.1 never finds 10.0.0.10.
             For i = 0 To FilterArray.GetUpperBound(0)
-                If frmMain.lstResults.FindItemWithText(FilterArray(i).Text, False, 0) IsNot Nothing Then
-                    frmMain.lstResults.FindItemWithText(FilterArray(i).Text, False, 0).Selected = True
+                If frmMain.lstResults.FindItemWithText(FilterArray(i).Text, False, 0, False) IsNot Nothing Then
+                    frmMain.lstResults.FindItemWithText(FilterArray(i).Text, False, 0, False).Selected = True
                 End If
             Next
             ' Keeps the new selection visible while focus is still on this dialog.

@@ -76,6 +76,10 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub mnuMainEDA_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuMainEDA.Click
+        ' Every shown row leaves ResultsList too; rows hidden by a search or filter stay there.
+        For a As Integer = lstResults.Items.Count - 1 To 0 Step -1
+            ResultsList.RemoveAt(GetListIndexOfIP(ResultsList, lstResults.Items(a).SubItems(0).Text))
+        Next
         lstResults.Items.Clear()
         DeleteCheck()
     End Sub
@@ -229,6 +233,9 @@ Partial Public Class frmMain
             If NrS <> (lstResults.SelectedItems.Count - 1) Then Text = Text & "" & vbNewLine
         Next
 
+        ' No row selected and no header, or only empty cells: nothing is copied, and the clipboard
+        ' keeps its old contents.
+        If Text = "" Then Exit Sub
         Clipboard.Clear()
         Clipboard.SetText(Text)
     End Sub

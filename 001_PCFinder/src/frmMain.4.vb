@@ -301,7 +301,8 @@ Partial Public Class frmMain
             End If
             ' Only the first three start octets and the fourth octet of each end form the range.
             ' The fourth start octet must not exceed the fourth end octet, or the array sizes go
-            ' negative.
+            ' negative, so the rule of leaving the start box is applied here too.
+            txtStartOctet4_LostFocus(txtStartOctet4, System.EventArgs.Empty)
             DomainIP = CInt(txtStartOctet1.Text) & "." & CInt(txtStartOctet2.Text) & "." & CInt(txtStartOctet3.Text) & "."
             StartIP = CInt(txtStartOctet4.Text)
             EndIP = CInt(txtEndOctet4.Text)

@@ -54,44 +54,55 @@ Public Class frmUpdate
         If MsgBox("Are you sure you want to download and run the update?", MsgBoxStyle.YesNo, "Download Update?") = MsgBoxResult.Yes Then
             'Variables
             Dim binReader As Object = New System.IO.FileStream(Application.StartupPath & "\Update.exe", IO.FileMode.Create, IO.FileAccess.Write)
-            Dim req As Object = Net.WebRequest.Create(AppNode.ChildNodes(2).ChildNodes(1).ChildNodes(0).ChildNodes(0).InnerText)
-            Dim resp As Net.WebResponse = req.GetResponse()
-            Dim Buffer(256) As Byte
-            Dim BytesRead As Integer
-            Dim Total As Integer
-            'Show progress bar
-            prgUpdate.Minimum = 0
-            prgUpdate.Value = 0
-            prgUpdate.Maximum = resp.ContentLength
-            prgUpdate.Visible = True
-            Downloading = True
-            CancelDownload = False
-            btnCancel.Focus()
-            Application.DoEvents()
-            Dim sr As IO.Stream = resp.GetResponseStream()
-            Do
-                BytesRead = sr.Read(Buffer, 0, 256)
-                binReader.Write(Buffer, 0, BytesRead)
-                Total += BytesRead
-                'Progress
-                If resp.ContentLength < Total Then
-                    prgUpdate.Value = resp.ContentLength
-                Else
-                    prgUpdate.Value = Total
-                End If
+            Dim resp As Net.WebResponse = Nothing
+            ' A request or read that fails leaves Downloading False, so the update is not run and
+            ' the error below is shown. A length that the server does not send reads as -1, which
+            ' leaves the bar empty.
+            Try
+                Dim req As Object = Net.WebRequest.Create(AppNode.ChildNodes(2).ChildNodes(1).ChildNodes(0).ChildNodes(0).InnerText)
+                resp = req.GetResponse()
+                Dim Buffer(256) As Byte
+                Dim BytesRead As Integer
+                Dim Total As Integer
+                'Show progress bar
+                prgUpdate.Minimum = 0
+                prgUpdate.Value = 0
+                prgUpdate.Maximum = Math.Max(resp.ContentLength, 0)
+                prgUpdate.Visible = True
+                Downloading = True
+                CancelDownload = False
                 btnCancel.Focus()
                 Application.DoEvents()
-            Loop While (BytesRead <> 0) And (CancelDownload = False)
-            sr.Close()
-            binReader.Close()
+                Dim sr As IO.Stream = resp.GetResponseStream()
+                Do
+                    BytesRead = sr.Read(Buffer, 0, 256)
+                    binReader.Write(Buffer, 0, BytesRead)
+                    Total += BytesRead
+                    'Progress
+                    If resp.ContentLength < Total Then
+                        prgUpdate.Value = prgUpdate.Maximum
+                    Else
+                        prgUpdate.Value = Total
+                    End If
+                    btnCancel.Focus()
+                    Application.DoEvents()
+                Loop While (BytesRead <> 0) And (CancelDownload = False)
+                sr.Close()
+            Catch ex As Exception
+                Downloading = False
+            Finally
+                If resp IsNot Nothing Then resp.Close()
+                binReader.Close()
+            End Try
             'Run Update program
-            If Not CancelDownload Then
+            If Downloading And Not CancelDownload Then
                 My.Computer.FileSystem.RenameFile(Application.StartupPath & "\RunUpdate.exe", "RunningUpdate.exe")
                 Shell(Application.StartupPath & "\RunningUpdate.exe")
                 End
-            Else
+            ElseIf CancelDownload Then
                 CancelDownload = False
                 Downloading = False
+                Exit Sub
             End If
             MsgBox("There was an error while downloading the update.", MsgBoxStyle.OkOnly, "Download Error")
             Downloading = False

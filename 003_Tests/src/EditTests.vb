@@ -35,6 +35,12 @@ Public Class EditTests
                    Main.mnuMainEDA.PerformClick()
                    Assert.Empty(UI.Rows())
                    Assert.False(Main.mnuMainFE.Enabled Or Main.mnuMainES.Enabled Or Main.mnuMainED.Enabled Or Main.mnuMainEC.Enabled Or Main.mnuMainVS.Enabled Or Main.mnuMainEF.Enabled Or Main.btnFind.Enabled Or Main.btnFilter.Enabled)
+                   ' With a search active, Delete All takes the shown rows out of the saved results too.
+                   UI.Fill("10.0.0.5|EE|five", "10.0.0.6|FF|six")
+                   FindFilterTests.Find("five", "H")
+                   Main.mnuMainEDA.PerformClick()
+                   Main.btnFind.PerformClick()
+                   Assert.Equal({"10.0.0.6|FF|six"}, UI.Rows())
                End Sub)
     End Sub
 
@@ -64,6 +70,11 @@ Public Class EditTests
                    Main.mnuMainECM.PerformClick()
                    Main.mnuMainECH.PerformClick()
                    Main.mnuMainECSC.PerformClick()
+                   Main.mnuMainECC.PerformClick()
+                   Assert.Equal("MAC Address" & vbCrLf & "AA" & vbCrLf & "CC", Clipboard.GetText())
+                   ' No row selected and no header: nothing to copy, and the clipboard keeps its text.
+                   Main.mnuMainECH.PerformClick()
+                   Main.mnuMainESD.PerformClick()
                    Main.mnuMainECC.PerformClick()
                    Assert.Equal("MAC Address" & vbCrLf & "AA" & vbCrLf & "CC", Clipboard.GetText())
                End Sub)

@@ -1,6 +1,6 @@
 Public Class FindFilterTests
     ''' <summary>Find in Results through frmFind, as a user fills it in.</summary>
-    Private Shared Sub Find(ByVal Search As String, ByVal Fields As String, Optional ByVal CaseSensitive As Boolean = False, Optional ByVal JustSelect As Boolean = False)
+    Friend Shared Sub Find(ByVal Search As String, ByVal Fields As String, Optional ByVal CaseSensitive As Boolean = False, Optional ByVal JustSelect As Boolean = False)
         UI.OnModal = Sub(Dialog)
                          Dim Form = DirectCast(Dialog, PCFinder.frmFind)
                          Form.txtSearch.Text = Search
@@ -89,6 +89,12 @@ Public Class FindFilterTests
                    Assert.Equal({"10.0.0.3"}, IPs())
                    Main.btnFilter.PerformClick()
                    Assert.Equal({"10.0.0.1", "10.0.0.3"}, IPs())
+                   ' Just selecting takes whole addresses: 10.0.0.1 is not 10.0.0.10, sorted above it.
+                   Main.btnFind.PerformClick()
+                   UI.Fill("10.0.0.10|DD|named")
+                   Main.mnuMainVSID.PerformClick()
+                   Filter("radAll", "radNotResponding", "radHostEither", JustSelect:=True)
+                   Assert.Equal({"10.0.0.1"}, UI.Selected())
                End Sub)
     End Sub
 End Class

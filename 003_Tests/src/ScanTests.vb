@@ -41,6 +41,15 @@ Public Class ScanTests
     End Sub
 
     <Fact>
+    Public Sub StartAboveEndIsPutInOrder()
+        ' Start Scan raises the end to the start, as leaving the start box does.
+        UI.Run(Sub()
+                   Assert.Equal({"10.77.0.4|Not Responding|Not Responding"}, Scan(Sub(Main) Exit Sub, "2", "4"))
+                   Assert.Equal("4", UI.Main.txtEndOctet4.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub OptionsChooseTheSources()
         UI.Run(Sub()
                    ' Fast MAC Lookup off: the MAC from the NetBIOS reply (nmbd sends zeros), none without one.

@@ -17,6 +17,11 @@ Public Class SortTests
                        Assert.Equal(If(Sort.Descending, Order.Reverse(), Order), Keys)
                        Assert.True(Sort.Menu.Checked)
                    Next
+                   ' Two rows sort too.
+                   Main.mnuMainEDA.PerformClick()
+                   UI.Fill("10.0.0.1||b", "10.0.0.2||a")
+                   Main.mnuMainVSNA.PerformClick()
+                   Assert.Equal({"10.0.0.2||a", "10.0.0.1||b"}, UI.Rows())
                End Sub)
     End Sub
 
