@@ -15,7 +15,7 @@ case "${1:-}" in
 esac
 
 # Restore and build here: the namespace reaches no registry.
-dotnet build 003_Tests/src/PCFinder.Tests.vbproj -nologo -v:q
+dotnet build PCFinder.Tests/PCFinder.Tests.vbproj -nologo -v:q
 bash stubs/testlan.sh up
 
 stop() {
@@ -36,7 +36,7 @@ in_bin=("${in_ns[@]}" MONO_PATH="$PWD/bin")
 
 case "${1:-}" in
   test)
-    "${in_ns[@]}" mono 003_Tests/bin/xunit.console.exe 003_Tests/bin/PCFinder.Tests.dll -noappdomain ;;
+    "${in_ns[@]}" mono PCFinder.Tests/bin/xunit.console.exe PCFinder.Tests/bin/PCFinder.Tests.dll -noappdomain ;;
   pcfinder)
     "${in_ns[@]}" python3 -m http.server 80 --bind 127.0.0.1 --directory stubs/server >"$RUN/server.log" 2>&1 &
     echo $! >"$RUN/server.pid"
