@@ -15,9 +15,9 @@ Public Class frmFind
 
         ' Each checked field adds its own bit (4, 8 or 16), so IP plus host name gives 20; zero
         ' means nothing was checked.
-        If chkIPAddr.Checked Then intFindBy += 4
-        If chkMACAddr.Checked Then intFindBy += 8
-        If chkHostName.Checked Then intFindBy += 16
+        If chkIPAddr.Checked Then intFindBy += frmMain.Finding.IPAddr
+        If chkMACAddr.Checked Then intFindBy += frmMain.Finding.MACAddr
+        If chkHostName.Checked Then intFindBy += frmMain.Finding.HostName
 
         If intFindBy = 0 Then MsgBox("Please check the fields that you wish to search.") : Exit Sub
 

@@ -272,33 +272,33 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub mnuMainVSIA_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuMainVSIA.Click
-        ' Each sort item passes 1, 2 or 3, and its paired item passes the negated value.
-        Sort.Sort(lstResults, 1)
+        ' Each sort item has a paired item that passes the negated mode.
+        Sort.Sort(lstResults, Sorting.IPAddrAsc)
         mnuMainVSIA.Checked = True
     End Sub
 
     Private Sub mnuMainVSID_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuMainVSID.Click
-        Sort.Sort(lstResults, -1)
+        Sort.Sort(lstResults, Sorting.IPAddrDes)
         mnuMainVSID.Checked = True
     End Sub
 
     Private Sub mnuMainVSMA_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuMainVSMA.Click
-        Sort.Sort(lstResults, 2)
+        Sort.Sort(lstResults, Sorting.MACAddrAsc)
         mnuMainVSMA.Checked = True
     End Sub
 
     Private Sub mnuMainVSMD_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuMainVSMD.Click
-        Sort.Sort(lstResults, -2)
+        Sort.Sort(lstResults, Sorting.MACAddrDes)
         mnuMainVSMD.Checked = True
     End Sub
 
     Private Sub mnuMainVSNA_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuMainVSNA.Click
-        Sort.Sort(lstResults, 3)
+        Sort.Sort(lstResults, Sorting.HostNameAsc)
         mnuMainVSNA.Checked = True
     End Sub
 
     Private Sub mnuMainVSND_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuMainVSND.Click
-        Sort.Sort(lstResults, -3)
+        Sort.Sort(lstResults, Sorting.HostNameDes)
         mnuMainVSND.Checked = True
     End Sub
 

@@ -2,10 +2,10 @@ Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Enter (code 13) in the last octet box starts the scan as if Start were clicked.
+    ''' Enter in the last octet box starts the scan as if Start were clicked.
     ''' </summary>
     Private Sub txtEndOctet4_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtEndOctet4.KeyPress
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             btnStart.Focus()
             btnStart_Click(txtEndOctet4, System.EventArgs.Empty)
         End If
@@ -404,12 +404,12 @@ Partial Public Class frmMain
                 End If
             Next
             ' These rows are saved to ResultsList as the copy that RestoreResults rebuilds from.
-            ' Sort.SortedBy = 1 marks the fresh list as being in scan order.
+            ' Sorting.IPAddrAsc marks the fresh list as being in scan order.
             ReDim ResultsArray(lstResults.Items.Count - 1)
             lstResults.Items.CopyTo(ResultsArray, 0)
             ResultsList.Clear()
             ResultsList.AddRange(ResultsArray)
-            Sort.SortedBy = 1
+            Sort.SortedBy = Sorting.IPAddrAsc
             EnableUI()
             tmrScanStatus.Enabled = False
             lblStatus.Text = IIf(CancelScan, "Scan Canceled", "Scan Complete - " & (EndIP - StartIP + 1) & "/" & (EndIP - StartIP + 1))

@@ -293,19 +293,19 @@ Partial Public Class frmMain
                 Case 0 'IP Address
                     ' Clicking a column that is already ascending sorts it descending. Otherwise
                     ' it sorts ascending.
-                    If Sort.SortedBy = Sort.IPAddrAsc Then
+                    If Sort.SortedBy = Sorting.IPAddrAsc Then
                         mnuMainVSID_Click(lstResults, EventArgs.Empty)
                     Else
                         mnuMainVSIA_Click(lstResults, EventArgs.Empty)
                     End If
                 Case 1 'MAC Address
-                    If Sort.SortedBy = Sort.MACAddrAsc Then
+                    If Sort.SortedBy = Sorting.MACAddrAsc Then
                         mnuMainVSMD_Click(lstResults, EventArgs.Empty)
                     Else
                         mnuMainVSMA_Click(lstResults, EventArgs.Empty)
                     End If
                 Case 2 'Host Name
-                    If Sort.SortedBy = Sort.HostNameAsc Then
+                    If Sort.SortedBy = Sorting.HostNameAsc Then
                         mnuMainVSND_Click(lstResults, EventArgs.Empty)
                     Else
                         mnuMainVSNA_Click(lstResults, EventArgs.Empty)
