@@ -189,15 +189,15 @@ Partial Public Class frmMain
                 Exit Sub
         End Select
 
-        Dim Total As String
+        Dim Separator As String
         If mnuMainECST.Checked = True Then
-            Total = vbTab
+            Separator = vbTab
         ElseIf mnuMainECSC.Checked = True Then
-            Total = ","
+            Separator = ","
         ElseIf mnuMainECSS.Checked = True Then
-            Total = " "
+            Separator = " "
         ElseIf mnuMainECSA.Checked = True Then
-            Total = ", "
+            Separator = ", "
         Else
             Exit Sub
         End If
@@ -215,7 +215,7 @@ Partial Public Class frmMain
                 If NC2 = (NumCol - 1) Then
                     Text = Text & HeaderTitle(NC2) & "" & vbNewLine
                 Else
-                    Text = Text & HeaderTitle(NC2) & Total
+                    Text = Text & HeaderTitle(NC2) & Separator
                 End If
             Next
         End If
@@ -226,7 +226,7 @@ Partial Public Class frmMain
                 If NC2 = (NumCol - 1) Then
                     Text = Text & lstResults.SelectedItems.Item(NrS).SubItems.Item(NC2).Text
                 Else
-                    Text = Text & lstResults.SelectedItems.Item(NrS).SubItems.Item(NC2).Text & Total
+                    Text = Text & lstResults.SelectedItems.Item(NrS).SubItems.Item(NC2).Text & Separator
                 End If
             Next
             ' Rows are joined by newlines, with none after the last row.

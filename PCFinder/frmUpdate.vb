@@ -53,7 +53,7 @@ Public Class frmUpdate
         'Confirmation
         If MsgBox("Are you sure you want to download and run the update?", MsgBoxStyle.YesNo, "Download Update?") = MsgBoxResult.Yes Then
             'Variables
-            Dim binReader As Object = New System.IO.FileStream(Application.StartupPath & "\Update.exe", IO.FileMode.Create, IO.FileAccess.Write)
+            Dim binWriter As Object = New System.IO.FileStream(Application.StartupPath & "\Update.exe", IO.FileMode.Create, IO.FileAccess.Write)
             Dim resp As Net.WebResponse = Nothing
             ' A request or read that fails leaves Downloading False, so the update is not run and
             ' the error below is shown. A length that the server does not send reads as -1, which
@@ -76,7 +76,7 @@ Public Class frmUpdate
                 Dim sr As IO.Stream = resp.GetResponseStream()
                 Do
                     BytesRead = sr.Read(Buffer, 0, 256)
-                    binReader.Write(Buffer, 0, BytesRead)
+                    binWriter.Write(Buffer, 0, BytesRead)
                     Total += BytesRead
                     'Progress
                     If resp.ContentLength < Total Then
@@ -92,7 +92,7 @@ Public Class frmUpdate
                 Downloading = False
             Finally
                 If resp IsNot Nothing Then resp.Close()
-                binReader.Close()
+                binWriter.Close()
             End Try
             'Run Update program
             If Downloading And Not CancelDownload Then
