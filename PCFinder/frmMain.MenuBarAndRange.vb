@@ -213,7 +213,7 @@ Partial Public Class frmMain
             ' first row.
             For NC2 = NC1 To NumCol - 1 Step Factor
                 If NC2 = (NumCol - 1) Then
-                    Text = Text & HeaderTitle(NC2) & "" & vbNewLine
+                    Text = Text & HeaderTitle(NC2) & vbNewLine
                 Else
                     Text = Text & HeaderTitle(NC2) & Separator
                 End If
@@ -230,7 +230,7 @@ Partial Public Class frmMain
                 End If
             Next
             ' Rows are joined by newlines, with none after the last row.
-            If NrS <> (lstResults.SelectedItems.Count - 1) Then Text = Text & "" & vbNewLine
+            If NrS <> (lstResults.SelectedItems.Count - 1) Then Text = Text & vbNewLine
         Next
 
         ' No row selected and no header, or only empty cells: nothing is copied, and the clipboard
