@@ -285,7 +285,7 @@ Partial Public Class frmMain
         End Structure
     End Structure
 
-#Region "Accessibility Properties"
+#Region "Result List, Status and Update Events"
     Private Sub lstResults_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles lstResults.ColumnClick
         ' Sorting by header is allowed only with two or more rows and no scan running.
         If lstResults.Items.Count > 1 And btnStart.Text = "Start Scan" Then
